@@ -104,7 +104,7 @@ Public Class frmRegister
 
 #End Region
 
-    Private Sub tipSiteCode_Popup(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PopupEventArgs) Handles ToolTip1.Popup
+    Private Sub ToolTip1_Popup(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PopupEventArgs) Handles ToolTip1.Popup
 
     End Sub
 
